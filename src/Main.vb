@@ -267,7 +267,7 @@ Done:
             ' This refuses a destination inside any checked folder. With "d:\a" checked, a
             ' destination of "d:\a\b" matches "d:\a\*" and the whole copy is cancelled before any
             ' item is processed.
-            If fb.SelectedPath.ToLower() Like (Path.ToLower() & "\*") Then
+            If fb.SelectedPath.ToLower() Like (Path.ToLower() & IO.Path.DirectorySeparatorChar & "*") Then
                 MsgBox("Cannot copy '" & Path & "' to '" & fb.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
@@ -282,25 +282,25 @@ Done:
                         ' - name", trying N from 0 to 1000. If all 1001 names exist, the item is
                         ' not copied.
                         For i As Integer = 0 To 1000
-                            If Not FileIO.FileSystem.FileExists(fb.SelectedPath & "\FST Copy " & CType(i, String) & " - " & fInfo.Name) Then
-                                FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & "\FST Copy " & CType(i, String) & " - " & fInfo.Name, FileIO.UIOption.AllDialogs)
+                            If Not FileIO.FileSystem.FileExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fInfo.Name) Then
+                                FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fInfo.Name, FileIO.UIOption.AllDialogs)
                                 Exit For
                             End If
                         Next
                     Else
-                        FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & "\" & fInfo.Name, FileIO.UIOption.AllDialogs)
+                        FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & fInfo.Name, FileIO.UIOption.AllDialogs)
                     End If
                 Else
                     Dim fiInfo As New IO.DirectoryInfo(Path)
                     If fb.SelectedPath.ToLower = fiInfo.Parent.FullName.ToLower Then
                         For i As Integer = 0 To 1000
-                            If Not FileIO.FileSystem.DirectoryExists(fb.SelectedPath & "\FST Copy " & CType(i, String) & " - " & fiInfo.Name) Then
-                                FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & "\FST Copy " & CType(i, String) & " - " & fiInfo.Name, FileIO.UIOption.AllDialogs)
+                            If Not FileIO.FileSystem.DirectoryExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fiInfo.Name) Then
+                                FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fiInfo.Name, FileIO.UIOption.AllDialogs)
                                 Exit For
                             End If
                         Next
                     Else
-                        FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & "\" & fiInfo.Name, FileIO.UIOption.AllDialogs)
+                        FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & fiInfo.Name, FileIO.UIOption.AllDialogs)
                     End If
                 End If
             Catch ex As Exception
@@ -326,7 +326,7 @@ Done:
         For Each o As Object In lbCRS.Items
             If o.ToString = "Checked Node(s). <Click> (Un)select, <Ctrl+D> Remove" Then Continue For
             Path = o.ToString().Split("*")(0).Trim()
-            If fb.SelectedPath.ToLower() Like (Path.ToLower() & "\*") Then
+            If fb.SelectedPath.ToLower() Like (Path.ToLower() & IO.Path.DirectorySeparatorChar & "*") Then
                 MsgBox("Cannot move '" & Path & "' to '" & fb.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
                 GoTo Done
             End If
@@ -344,7 +344,7 @@ Done:
                         MsgBox("Cannot move '" & Path & "' to '" & fb.SelectedPath & "' due to the destination is the source folder.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         GoTo Done
                     Else
-                        FileIO.FileSystem.MoveFile(Path, fb.SelectedPath & "\" & fInfo.Name, FileIO.UIOption.AllDialogs)
+                        FileIO.FileSystem.MoveFile(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & fInfo.Name, FileIO.UIOption.AllDialogs)
                     End If
                 Else
                     Dim fiInfo As New IO.DirectoryInfo(Path)
@@ -352,7 +352,7 @@ Done:
                         MsgBox("Cannot move '" & Path & "' to '" & fb.SelectedPath & "' due to the destination is the source folder.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         GoTo Done
                     Else
-                        FileIO.FileSystem.MoveDirectory(Path, fb.SelectedPath & "\" & fiInfo.Name, FileIO.UIOption.AllDialogs)
+                        FileIO.FileSystem.MoveDirectory(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & fiInfo.Name, FileIO.UIOption.AllDialogs)
                     End If
                 End If
             Catch ex As Exception
@@ -416,9 +416,9 @@ Done:
             rnSource = fiRename.Name
             pn = fiRename.Parent.FullName
         End If
-        ' Adds the trailing backslash that a folder path lacks. A drive root such as "C:\" already
+        ' Adds the trailing separator that a folder path lacks. A drive root such as "C:\" already
         ' ends with one.
-        If Not Strings.Right(pn, 1) = "\" Then pn = pn & "\"
+        If Not Strings.Right(pn, 1) = IO.Path.DirectorySeparatorChar Then pn = pn & IO.Path.DirectorySeparatorChar
         Do
             rn = InputBox("Please input the new name for " & rnSource, DefaultResponse:=rnSource).Trim
             ' The comparison ignores case, so a new name that differs only in letter case leaves
@@ -720,11 +720,11 @@ Done:
                     ' Checking a folder first drops any listed descendants, because the folder now
                     ' covers them. It then refuses if an ancestor is already listed. The trailing
                     ' "\*" keeps "c:\ab" from matching "c:\abc".
-                    If Path Like (e.Node.Name.ToLower & "\*") Then lbCRS.Items.RemoveAt(icnt)
+                    If Path Like (e.Node.Name.ToLower & IO.Path.DirectorySeparatorChar & "*") Then lbCRS.Items.RemoveAt(icnt)
                 Next
                 upperIndex = lbCRS.Items.Count - 1
                 For icnt = upperIndex To 1 Step -1
-                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & "\*") Then
+                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar & "*") Then
                         e.Node.Checked = False
                         MsgBox("You have checked the parent folder of this folder, do not need to check it again.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         Exit Sub
@@ -734,7 +734,7 @@ Done:
             If FileIO.FileSystem.FileExists(e.Node.Name) Then
                 upperIndex = lbCRS.Items.Count - 1
                 For icnt = upperIndex To 1 Step -1
-                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & "\*") Then
+                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar & "*") Then
                         e.Node.Checked = False
                         MsgBox("You have checked the parent folder of this file, do not need to check it again.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         Exit Sub
@@ -797,7 +797,7 @@ Done:
             Return True
         Else
             MsgBox(tn.Name & vbNewLine & "no longer exists and will be removed.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
-            tv.Nodes.Remove(tn)
+            tn.Remove()
             Return False
         End If
     End Function
