@@ -96,12 +96,45 @@ Module Ui
         Next
     End Sub
 
-    ' Shows the program's main form, as the program starts it, on the UI thread.
-    Public Function Open() As Main
-        Dim m As Main = My.MyProject.Forms.Main
-        m.Show()
-        Return m
+    ' Shows the program's main form as the program starts it, runs the action on it on the UI
+    ' thread, and closes it.
+    Public Sub Session(ByVal action As Action(Of Main))
+        Run(Sub()
+                Dim m As Main = My.MyProject.Forms.Main
+                m.Show()
+                Try
+                    action(m)
+                Finally
+                    m.Close()
+                End Try
+            End Sub)
+    End Sub
+
+    ' What explorer was asked to open so far, a line each.
+    Public Function Log() As String()
+        Dim lines As String() = {}
+        ' Shell does not wait for explorer, so its line may come a moment later.
+        For i As Integer = 1 To 20
+            If File.Exists(Opened) Then lines = File.ReadAllLines(Opened)
+            Thread.Sleep(50)
+        Next
+        Return lines
     End Function
+
+    Public Sub Key(ByVal c As Control, ByVal keyData As Keys)
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(keyData)})
+    End Sub
+
+    ' The right list's entries after its header.
+    Public Function Entries(ByVal m As Main) As String()
+        Return m.lbCRS.Items.Cast(Of Object)().Skip(1).Select(Function(o) o.ToString()).ToArray()
+    End Function
+
+    Public Sub Check(ByVal m As Main, ByVal ParamArray paths() As String)
+        For Each p As String In paths
+            Node(m, p).Checked = True
+        Next
+    End Sub
 
     ' Selects each folder from the drive down to the path, loading it, and returns its node.
     Public Function Node(ByVal m As Main, ByVal target As String) As TreeNode
