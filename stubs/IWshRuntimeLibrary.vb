@@ -56,7 +56,8 @@ Namespace IWshRuntimeLibrary
         ' The source of a network mount, as the system's mount table gives it.
         Public ReadOnly Property ShareName As String
             Get
-                If DriveType <> DriveTypeConst.Remote Then Return String.Empty
+                ShareName = String.Empty
+                If DriveType <> DriveTypeConst.Remote Then Exit Property
                 For Each line As String In IO.File.ReadAllLines("/proc/mounts")
                     Dim fields() As String = line.Split(" "c)
                     If fields(1).Replace("\040", " ").TrimEnd("/"c) = mount.Name.TrimEnd("/"c) Then ShareName = fields(0).Replace("\040", " ")
