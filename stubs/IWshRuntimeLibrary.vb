@@ -113,13 +113,19 @@ Namespace IWshRuntimeLibrary
 
         Public ReadOnly Property SubFolders As Folders
             Get
-                Return New Folders(info.GetDirectories())
+                SubFolders = New Folders()
+                For Each d As IO.DirectoryInfo In info.GetDirectories()
+                    SubFolders.Add(New Folder(d))
+                Next
             End Get
         End Property
 
         Public ReadOnly Property Files As Files
             Get
-                Return New Files(info.GetFiles())
+                Files = New Files()
+                For Each f As IO.FileInfo In info.GetFiles()
+                    Files.Add(New File(f))
+                Next
             End Get
         End Property
     End Class
@@ -157,46 +163,10 @@ Namespace IWshRuntimeLibrary
     End Class
 
     Public Class Folders
-        Implements IEnumerable
-
-        Private ReadOnly items As New List(Of Folder)
-
-        Friend Sub New(ByVal dirs() As IO.DirectoryInfo)
-            For Each d As IO.DirectoryInfo In dirs
-                items.Add(New Folder(d))
-            Next
-        End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
+        Inherits List(Of Folder)
     End Class
 
     Public Class Files
-        Implements IEnumerable
-
-        Private ReadOnly items As New List(Of File)
-
-        Friend Sub New(ByVal files() As IO.FileInfo)
-            For Each f As IO.FileInfo In files
-                items.Add(New File(f))
-            Next
-        End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return items.GetEnumerator()
-        End Function
+        Inherits List(Of File)
     End Class
 End Namespace
