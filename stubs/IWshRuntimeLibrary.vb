@@ -66,10 +66,11 @@ Namespace IWshRuntimeLibrary
         End Property
     End Class
 
-    Public Class Folder
-        Private ReadOnly info As IO.DirectoryInfo
+    ' What a folder and a file have in common.
+    Public MustInherit Class Item
+        Protected ReadOnly info As IO.FileSystemInfo
 
-        Friend Sub New(ByVal info As IO.DirectoryInfo)
+        Friend Sub New(ByVal info As IO.FileSystemInfo)
             Me.info = info
         End Sub
 
@@ -90,12 +91,20 @@ Namespace IWshRuntimeLibrary
                 Return New Drive(info.FullName)
             End Get
         End Property
+    End Class
+
+    Public Class Folder
+        Inherits Item
+
+        Friend Sub New(ByVal info As IO.DirectoryInfo)
+            MyBase.New(info)
+        End Sub
 
         ' The bytes of every file below the folder. Linked folders are not followed, and any part
         ' that can't be read raises an error.
         Public ReadOnly Property Size As Long
             Get
-                Return SizeOf(info)
+                Return SizeOf(CType(info, IO.DirectoryInfo))
             End Get
         End Property
 
@@ -114,7 +123,7 @@ Namespace IWshRuntimeLibrary
         Public ReadOnly Property SubFolders As Folders
             Get
                 SubFolders = New Folders()
-                For Each d As IO.DirectoryInfo In info.GetDirectories()
+                For Each d As IO.DirectoryInfo In CType(info, IO.DirectoryInfo).GetDirectories()
                     SubFolders.Add(New Folder(d))
                 Next
             End Get
@@ -123,7 +132,7 @@ Namespace IWshRuntimeLibrary
         Public ReadOnly Property Files As Files
             Get
                 Files = New Files()
-                For Each f As IO.FileInfo In info.GetFiles()
+                For Each f As IO.FileInfo In CType(info, IO.DirectoryInfo).GetFiles()
                     Files.Add(New File(f))
                 Next
             End Get
@@ -131,33 +140,15 @@ Namespace IWshRuntimeLibrary
     End Class
 
     Public Class File
-        Private ReadOnly info As IO.FileInfo
+        Inherits Item
 
         Friend Sub New(ByVal info As IO.FileInfo)
-            Me.info = info
+            MyBase.New(info)
         End Sub
-
-        Public ReadOnly Property Name As String
-            Get
-                Return info.Name
-            End Get
-        End Property
-
-        Public ReadOnly Property Path As String
-            Get
-                Return info.FullName
-            End Get
-        End Property
 
         Public ReadOnly Property Size As Long
             Get
-                Return info.Length
-            End Get
-        End Property
-
-        Public ReadOnly Property Drive As Drive
-            Get
-                Return New Drive(info.FullName)
+                Return CType(info, IO.FileInfo).Length
             End Get
         End Property
     End Class
