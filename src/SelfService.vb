@@ -19,6 +19,15 @@ Module SelfService
 
     Public Sub AdjustToolbar(ByVal location As String)
         If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
+        ' Mono lays a moved toolbar out again neither for its new panel nor at its start height:
+        ' it is taken out at its start width, the panels are laid out before and after it joins
+        ' one, and a horizontal one gets its start height back.
+        Static size As Size = Main.ts.PreferredSize
+        Main.ts.Parent.Controls.Remove(Main.ts)
+        Main.ts.Bounds = New Rectangle(0, 0, size.Width, Main.ts.Height)
+        For Each panel As Control In Main.tsc.Controls
+            panel.PerformLayout()
+        Next
         With Main.tsc
             Select Case location
                 Case "Bottom"
@@ -30,6 +39,8 @@ Module SelfService
                 Case Else
                     .TopToolStripPanel.Controls.Add(Main.ts)
             End Select
+            If Main.ts.Orientation = Orientation.Horizontal Then Main.ts.Height = size.Height
+            Main.ts.Parent.PerformLayout()
         End With
     End Sub
 

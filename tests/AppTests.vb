@@ -4,6 +4,13 @@ Public Class AppTests
     Public Sub F7OptionsApplyOnOkAndNotOnCancel()
         Ui.Session(Sub(m)
                        Try
+                           Dim height As Integer = m.ts.Height, treeHeight As Integer = m.tv.Height
+                           Dim place = Function(p As String) As Action(Of Form)
+                                           Return Sub(f)
+                                                      CType(f, Options).cbToolbar.SelectedItem = p
+                                                      Ui.Click(f, "OK")
+                                                  End Sub
+                                       End Function
                            Ui.Reply(Sub(f)
                                         CType(f, Options).cbToolbar.SelectedItem = "Left"
                                         CType(f, Options).nudFontSize.Value = 12
@@ -12,12 +19,27 @@ Public Class AppTests
                                     Sub(f)
                                         CType(f, Options).cbToolbar.SelectedItem = "Right"
                                         Ui.Click(f, "Cancel")
-                                    End Sub)
+                                    End Sub, place("Top"), place("Left"), place("Bottom"))
                            Ui.Key(m, Keys.F7)
                            Ui.Key(m, Keys.F7)
                            Assert.Same(m.tsc.LeftToolStripPanel, m.ts.Parent)
                            Assert.Equal(12, m.tv.Font.Size)
                            Assert.Equal("Left", My.MySettings.Default.toolbarLocation)
+                           ' From the side to Top, and from the side to Bottom, the toolbar keeps its start height in the
+                           ' window, with the Help drop-down on it.
+                           Dim along = Sub(panel As ToolStripPanel)
+                                           Application.DoEvents()
+                                           Assert.Same(panel, m.ts.Parent)
+                                           Assert.True(m.ClientRectangle.Contains(m.RectangleToClient(m.ts.RectangleToScreen(m.ts.ClientRectangle))))
+                                           Assert.Equal(height, m.ts.Height)
+                                           Assert.True(m.ts.ClientRectangle.Contains(m.tsddbHelp.Bounds))
+                                           Assert.Equal(treeHeight, m.tv.Height)
+                                       End Sub
+                           Ui.Key(m, Keys.F7)
+                           along(m.tsc.TopToolStripPanel)
+                           Ui.Key(m, Keys.F7)
+                           Ui.Key(m, Keys.F7)
+                           along(m.tsc.BottomToolStripPanel)
                        Finally
                            My.MySettings.Default.Reset()
                        End Try
