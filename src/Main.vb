@@ -265,9 +265,9 @@ Done:
             If o.ToString = "Checked Node(s). <Click> (Un)select, <Ctrl+D> Remove" Then Continue For
             Path = o.ToString().Split("*")(0).Trim()
             ' This refuses a destination inside any checked folder. With "d:\a" checked, a
-            ' destination of "d:\a\b" matches "d:\a\*" and the whole copy is cancelled before any
-            ' item is processed.
-            If fb.SelectedPath.ToLower() Like (Path.ToLower() & IO.Path.DirectorySeparatorChar & "*") Then
+            ' destination of "d:\a\b" starts with "d:\a\" and the whole copy is cancelled before
+            ' any item is processed.
+            If fb.SelectedPath.ToLower().StartsWith(Path.ToLower() & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                 MsgBox("Cannot copy '" & Path & "' to '" & fb.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
                 Exit Sub
             End If
@@ -326,7 +326,7 @@ Done:
         For Each o As Object In lbCRS.Items
             If o.ToString = "Checked Node(s). <Click> (Un)select, <Ctrl+D> Remove" Then Continue For
             Path = o.ToString().Split("*")(0).Trim()
-            If fb.SelectedPath.ToLower() Like (Path.ToLower() & IO.Path.DirectorySeparatorChar & "*") Then
+            If fb.SelectedPath.ToLower().StartsWith(Path.ToLower() & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                 MsgBox("Cannot move '" & Path & "' to '" & fb.SelectedPath & "' due to the destination folder is a subfolder of the selected folder.", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly)
                 GoTo Done
             End If
@@ -451,7 +451,7 @@ Done:
                     Exit For
                 End If
             Next
-            tv.SelectedNode.Text = tv.SelectedNode.Text.Replace(rnSource, rn)
+            tv.SelectedNode.Text = Strings.Replace(tv.SelectedNode.Text, rnSource, rn, Count:=1)
             tv.SelectedNode.Name = pn & rn
         Else
             GoTo Fail
@@ -719,12 +719,12 @@ Done:
                     Path = lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower
                     ' Checking a folder first drops any listed descendants, because the folder now
                     ' covers them. It then refuses if an ancestor is already listed. The trailing
-                    ' "\*" keeps "c:\ab" from matching "c:\abc".
-                    If Path Like (e.Node.Name.ToLower & IO.Path.DirectorySeparatorChar & "*") Then lbCRS.Items.RemoveAt(icnt)
+                    ' separator keeps "c:\ab" from matching "c:\abc".
+                    If Path.StartsWith(e.Node.Name.ToLower & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then lbCRS.Items.RemoveAt(icnt)
                 Next
                 upperIndex = lbCRS.Items.Count - 1
                 For icnt = upperIndex To 1 Step -1
-                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar & "*") Then
+                    If e.Node.Name.ToLower.StartsWith(lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                         e.Node.Checked = False
                         MsgBox("You have checked the parent folder of this folder, do not need to check it again.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         Exit Sub
@@ -734,7 +734,7 @@ Done:
             If FileIO.FileSystem.FileExists(e.Node.Name) Then
                 upperIndex = lbCRS.Items.Count - 1
                 For icnt = upperIndex To 1 Step -1
-                    If e.Node.Name.ToLower Like (lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar & "*") Then
+                    If e.Node.Name.ToLower.StartsWith(lbCRS.Items(icnt).ToString.Split("*")(0).Trim.ToLower & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                         e.Node.Checked = False
                         MsgBox("You have checked the parent folder of this file, do not need to check it again.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
                         Exit Sub

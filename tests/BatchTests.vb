@@ -83,14 +83,14 @@ Public Class BatchTests
 
     <Fact>
     Public Sub CopyAndMoveRefuseADestinationInsideACheckedFolder()
-        Dim root As String = Ui.Make("big/inner/c.bin=5")
+        Dim root As String = Ui.Make("big[1]/inner/c.bin=5")
         Ui.Session(Sub(m)
-                       Ui.Check(m, root & "/big")
-                       Ui.Reply(Ui.Pick(root & "/big/inner"), Ui.Press("OK"), Ui.Pick(root & "/big/inner"), Ui.Press("OK"))
+                       Ui.Check(m, root & "/big[1]")
+                       Ui.Reply(Ui.Pick(root & "/big[1]/inner"), Ui.Press("OK"), Ui.Pick(root & "/big[1]/inner"), Ui.Press("OK"))
                        Ui.Key(m, Keys.Control Or Keys.C)
                        Ui.Key(m, Keys.Control Or Keys.M)
-                       Assert.Equal({"big/inner/c.bin"}, Directory.GetFiles(root, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(root.Length + 1)))
-                       Assert.Equal("Cannot copy '" & root & "/big' to '" & root & "/big/inner' due to the destination folder is a subfolder of the selected folder.", Ui.Said(1))
+                       Assert.Equal({"big[1]/inner/c.bin"}, Directory.GetFiles(root, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(root.Length + 1)))
+                       Assert.Equal("Cannot copy '" & root & "/big[1]' to '" & root & "/big[1]/inner' due to the destination folder is a subfolder of the selected folder.", Ui.Said(1))
                        Assert.StartsWith("Cannot move '", Ui.Said(3))
                    End Sub)
     End Sub

@@ -2,14 +2,14 @@ Public Class ResourceTests
 
     <Fact>
     Public Sub F2RenamesAndAsksAgainForAForbiddenName()
-        Dim root As String = Ui.Make("a.txt=10")
+        Dim root As String = Ui.Make("B=10")
         Ui.Session(Sub(m)
-                       Ui.Check(m, root & "/a.txt")
-                       Dim n As TreeNode = Ui.Node(m, root & "/a.txt")
+                       Ui.Check(m, root & "/B")
+                       Dim n As TreeNode = Ui.Node(m, root & "/B")
                        Ui.Reply(Ui.Type("b?.txt"), Ui.Press("OK"), Ui.Type("b.txt"))
                        Ui.Key(m, Keys.F2)
                        Assert.Equal("The resource name can't contain any of the following characters: \/:*?""<>|", Ui.Said(1))
-                       Assert.True(File.Exists(root & "/b.txt") And Not File.Exists(root & "/a.txt"))
+                       Assert.True(File.Exists(root & "/b.txt") And Not File.Exists(root & "/B"))
                        Assert.Equal(root & "/b.txt", n.Name)
                        Assert.Equal("b.txt -- 10 Byte", n.Text)
                        Assert.Equal({root & "/b.txt * File * 10 Byte"}, Ui.Entries(m))

@@ -37,19 +37,19 @@ Public Class TreeTests
 
     <Fact>
     Public Sub CheckingRefusesADriveAndAChildOfAListedFolder()
-        Dim root As String = Ui.Make("big/inner/c.bin=5", "big/b.bin=3000")
+        Dim root As String = Ui.Make("big[1]/inner/c.bin=5", "big[1]/b.bin=3000")
         Ui.Session(Sub(m)
                        Ui.Reply()
                        m.tv.Nodes(0).Checked = True
                        Assert.False(m.tv.Nodes(0).Checked)
                        Assert.Contains("you cannot check a drive", Ui.Said.Single())
                        ' A checked folder drops its listed descendants, then refuses them.
-                       Ui.Check(m, root & "/big/b.bin", root & "/big")
-                       Assert.Equal({root & "/big * Folder * 2.93 KB"}, Ui.Entries(m))
+                       Ui.Check(m, root & "/big[1]/b.bin", root & "/big[1]")
+                       Assert.Equal({root & "/big[1] * Folder * 2.93 KB"}, Ui.Entries(m))
                        Ui.Reply()
-                       Ui.Node(m, root & "/big/b.bin").Checked = False
-                       Ui.Check(m, root & "/big/inner", root & "/big/b.bin")
-                       Assert.Equal({root & "/big * Folder * 2.93 KB"}, Ui.Entries(m))
+                       Ui.Node(m, root & "/big[1]/b.bin").Checked = False
+                       Ui.Check(m, root & "/big[1]/inner", root & "/big[1]/b.bin")
+                       Assert.Equal({root & "/big[1] * Folder * 2.93 KB"}, Ui.Entries(m))
                        Assert.Equal({"You have checked the parent folder of this folder, do not need to check it again.", "You have checked the parent folder of this file, do not need to check it again."}, Ui.Said)
                    End Sub)
     End Sub
