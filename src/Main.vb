@@ -16,7 +16,7 @@ Public Class Main
             ' and numeric strings for folders and files, and CType converts both. A Tag that fails
             ' to convert raises an error, which is ignored outside a Debug start path, so the
             ' method returns 0 and that node compares equal to the other.
-            Return New Decimal(CType(ty.Tag, Long)).CompareTo(New Decimal(CType(tx.Tag, Long)))
+            Return CType(ty.Tag, Long).CompareTo(CType(tx.Tag, Long))
         End Function
     End Class
 
@@ -282,8 +282,8 @@ Done:
                         ' - name", trying N from 0 to 1000. If all 1001 names exist, the item is
                         ' not copied.
                         For i As Integer = 0 To 1000
-                            If Not FileIO.FileSystem.FileExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fInfo.Name) Then
-                                FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fInfo.Name, FileIO.UIOption.AllDialogs)
+                            If Not FileIO.FileSystem.FileExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & i & " - " & fInfo.Name) Then
+                                FileIO.FileSystem.CopyFile(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & i & " - " & fInfo.Name, FileIO.UIOption.AllDialogs)
                                 Exit For
                             End If
                         Next
@@ -294,8 +294,8 @@ Done:
                     Dim fiInfo As New IO.DirectoryInfo(Path)
                     If fb.SelectedPath.ToLower = fiInfo.Parent.FullName.ToLower Then
                         For i As Integer = 0 To 1000
-                            If Not FileIO.FileSystem.DirectoryExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fiInfo.Name) Then
-                                FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & CType(i, String) & " - " & fiInfo.Name, FileIO.UIOption.AllDialogs)
+                            If Not FileIO.FileSystem.DirectoryExists(fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & i & " - " & fiInfo.Name) Then
+                                FileIO.FileSystem.CopyDirectory(Path, fb.SelectedPath & IO.Path.DirectorySeparatorChar & "FST Copy " & i & " - " & fiInfo.Name, FileIO.UIOption.AllDialogs)
                                 Exit For
                             End If
                         Next
