@@ -107,7 +107,6 @@ Public Class Main
                 e.Node.Nodes.Add(tnTrial)
                 Continue For
             End If
-            str = ""
             Try
                 str = SelfService.IntelligentSize(CType(SubF.Size, Long))
                 strSize = SubF.Size.ToString
@@ -128,7 +127,6 @@ Public Class Main
                 e.Node.Nodes.Add(tnTrial)
                 Continue For
             End If
-            str = ""
             Try
                 str = SelfService.IntelligentSize(CType(FL.Size, Long))
                 strSize = FL.Size.ToString
@@ -679,8 +677,6 @@ Done:
                 End If
             Next
             Dim f, ff As String
-            f = String.Empty
-            ff = String.Empty
             ' Only counts above 1 take the plural, so zero reads "0 Folder".
             If fCount > 1 Then
                 f = fCount & " Folders / " & SelfService.IntelligentSize(fzSize)
@@ -741,7 +737,6 @@ Done:
                     End If
                 Next
             End If
-            Dim fi As String = String.Empty
             ' FindString matches by prefix. Appending " *" limits the match to this exact path and
             ' stops it from being added twice.
             If lbCRS.FindString(e.Node.Name & " *") = -1 Then
