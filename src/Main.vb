@@ -47,8 +47,8 @@ Public Class Main
                 ElseIf d.DriveType = IO.DriveType.Network Then
                     ' For a network drive, the label is replaced by the share name read through
                     ' the Windows Script Host file system object.
-                    Dim Shell = New FileSystemObjectClass()
-                    With Shell.GetDrive(d.Name)
+                    Dim fso = New FileSystemObjectClass()
+                    With fso.GetDrive(d.Name)
                         str = .ShareName & " (" & d.Name.Replace(":\", ":") & ")" & My.MySettings.Default.separator & " Total Size " & SelfService.IntelligentSize(d.TotalSize) & ", Free Space " & SelfService.IntelligentSize(d.TotalFreeSpace)
                     End With
                     tnDrive = New TreeNode(str, 4, 4)
@@ -78,8 +78,8 @@ Public Class Main
         ' Children load lazily, only when a node has none yet. To reload a node, callers clear its
         ' Nodes and then call this handler again.
         If e.Node.Nodes.Count > 0 Then Exit Sub
-        Dim shell = New FileSystemObjectClass()
-        Dim fo As Folder = shell.GetFolder(e.Node.Name)
+        Dim fso = New FileSystemObjectClass()
+        Dim fo As Folder = fso.GetFolder(e.Node.Name)
         Dim str As String = String.Empty
         Dim strSize As String = String.Empty
         Dim subfc, subffc As Integer
