@@ -150,7 +150,6 @@ Public Class Main
 
     Private Sub ToolbarClicked(ByRef tsi As ToolStripItem)
         If Not Declarer.startPath Like "*Debug" Then On Error Resume Next
-        Dim str As String = tsi.Name
         Dim larr(7) As String
         larr(0) = "tsbDel"
         larr(1) = "tsmiDel"
@@ -160,7 +159,7 @@ Public Class Main
         larr(5) = "tsmiCopy"
         larr(6) = "tsbMove"
         larr(7) = "tsmiMove"
-        If TSSIFL.Utility.General.InStrings(str, larr) Then
+        If TSSIFL.Utility.General.InStrings(tsi.Name, larr) Then
             ' Batch actions need at least one entry after the header row.
             If lbCRS.Items.Count < 2 Then
                 MsgBox("No available checked resource for this action.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly)
